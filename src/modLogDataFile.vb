@@ -151,6 +151,33 @@ Module modLogDataFile
     End Function
 
     ''' <summary>
+    ''' One table of the module-level MeasureData, its columns named as the log data grid's
+    ''' DataPropertyName values, No counting from 1.
+    ''' </summary>
+    Public Function Get_MeasureData() As DataSet
+        Dim Table As New DataTable("MeasureData")
+        Dim i As Integer
+
+        Table.Columns.Add("No", GetType(Integer))
+        Table.Columns.Add("MeasureDateTime", GetType(Date))
+        Table.Columns.Add("Wbgt", GetType(Single))
+        Table.Columns.Add("Temp", GetType(Single))
+        Table.Columns.Add("Humi", GetType(Single))
+        Table.Columns.Add("Wet", GetType(Single))
+        Table.Columns.Add("GloveTemp", GetType(Single))
+        Table.Columns.Add("GloveTemp_150", GetType(Single))
+
+        For i = 1 To MeasureData.Length
+            With MeasureData(i - 1)
+                Table.Rows.Add(i, .MeasureDateTime, .Wbgt, .Temp, .Humi, .Wet, .GloveTemp, .GloveTemp_150)
+            End With
+        Next i
+
+        Get_MeasureData = New DataSet
+        Get_MeasureData.Tables.Add(Table)
+    End Function
+
+    ''' <summary>
     ''' Export only: without the "HSM_DSP" marker, Get_LogData cannot read this file back. The
     ''' columns are ordered differently from the native file, with WBGT first, and each row's time
     ''' comes from MeasureDateTime.

@@ -78,6 +78,19 @@ Module modUserType
         mcSAMPLE_ERROR_STOP
     End Enum
 
+    ' 設定データ
+    Public Structure SetData_t
+        ''' <summary>
+        ''' Indexes 1 to MAX_POINT_TEMP and 1 to MAX_POINT_HUMI are used; Sub Main sizes both.
+        ''' </summary>
+        Public StdTemp() As Single
+        Public StdHumi() As Single
+        Public Temp_LineType As Integer
+        Public Temp_SampleTime As Integer
+        Public Humi_LineType As Integer
+        Public Humi_SampleTime As Integer
+    End Structure
+
     Public Structure TempCoefs_t
         ''' <summary>
         ''' Short, so each calibration point is a whole number.
