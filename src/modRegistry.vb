@@ -33,6 +33,7 @@ Module modRegistry
         Call Reg_Load_Temp_LineType()
         Call Reg_Load_TempSampleTime()
 
+        Call Reg_Load_StdHumi()
         Call Reg_Load_Humi_LineType()
         Call Reg_Load_HumiSampleTime()
 
