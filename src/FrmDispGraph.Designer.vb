@@ -43,7 +43,7 @@ Partial Class FrmDispGraph
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "FrmDispGraph"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "データグラフ表示"
         Me.ResumeLayout(False)
 
