@@ -63,16 +63,12 @@ Module FTD2XX
         Return FT_RESULT_t.FT_OK
     End Function
 
-    Private Function OpenPort(ByVal Index As Integer, ByRef Handle As Integer) As FT_RESULT_t
+    Public Function FT_Open(ByVal Index As Integer, ByRef Handle As Integer) As FT_RESULT_t
         If Index < 0 OrElse Index >= Devices().Length Then Return FT_RESULT_t.FT_DEVICE_NOT_FOUND
         Handle = NextHandle
         NextHandle += 1
         OpenPorts(Handle) = New FT_Port_t
         Return FT_RESULT_t.FT_OK
-    End Function
-
-    Public Function FT_Open(ByVal Index As Integer, ByRef Handle As Integer) As FT_RESULT_t
-        Return OpenPort(Index, Handle)
     End Function
 
     ''' <summary>
@@ -88,7 +84,7 @@ Module FTD2XX
             Case Else
                 Return FT_RESULT_t.FT_INVALID_PARAMETER
         End Select
-        Return OpenPort(Array.FindIndex(Devices(), Function(d) d(Field) = Name), Handle)
+        Return FT_Open(Array.FindIndex(Devices(), Function(d) d(Field) = Name), Handle)
     End Function
 
     Private Function Port(ByVal Handle As Integer, ByRef Result As FT_RESULT_t) As FT_Port_t
