@@ -83,9 +83,9 @@ Module modLogDataFile
                     Select Case strArrayTmp(0)
                         Case "保存ファイル名"
                         Case "測定場所"
-                            LogFileInfo.MeasureLocation = strArrayTmp(1)
+                            LogFileInfo.MeasureLocation = StrTmp(i).Substring(strArrayTmp(0).Length + 1)
                         Case "記録者"
-                            LogFileInfo.Person = strArrayTmp(1)
+                            LogFileInfo.Person = StrTmp(i).Substring(strArrayTmp(0).Length + 1)
                         Case "備考"
                             ' The array is sized to the fields after the label; a bare "備考" gives
                             ' an empty array.

@@ -21,6 +21,19 @@ Public Class LogDataFileTests
     End Sub
 
     <Fact>
+    Public Sub CommasInLocationAndPersonReadBack()
+        Dim FileName As String = IO.Path.GetTempFileName()
+        Dim Info As LogFileInfo_t = Sample()
+        Info.MeasureLocation = "第一工場,東棟"
+        Info.Person = "山田, 佐藤"
+        Save_LogData(FileName, Info, Samples())
+
+        Get_LogData(FileName)
+        Assert.Equal("第一工場,東棟", LogFileInfo.MeasureLocation)
+        Assert.Equal("山田, 佐藤", LogFileInfo.Person)
+    End Sub
+
+    <Fact>
     Public Sub FileWithoutMarkerIsRejected()
         Dim FileName As String = IO.Path.GetTempFileName()
         IO.File.WriteAllLines(FileName, {"OTHER", "データ数,0"})
