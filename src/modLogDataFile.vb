@@ -14,41 +14,44 @@ Module modLogDataFile
 
         FileReader = My.Computer.FileSystem.OpenTextFileWriter(FileName, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
 
-        ' Get_LogData rejects the file unless this marker is the first line.
-        FileReader.WriteLine("HSM_DSP")
+        Try
+            ' Get_LogData rejects the file unless this marker is the first line.
+            FileReader.WriteLine("HSM_DSP")
 
-        FileReader.WriteLine("保存ファイル名," & FileNameShort)
-        FileReader.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
-        FileReader.WriteLine("記録者," & LogFileInfo.Person)
-        ' Each comment entry becomes its own comma field, so an entry that contains a comma comes
-        ' back as two entries on reload.
-        FileReader.Write("備考")
-        For i = 1 To LogFileInfo.Comment.Length
-            FileReader.Write("," & LogFileInfo.Comment(i - 1))
-        Next
-        FileReader.Write(ControlChars.CrLf)
-        FileReader.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-        FileReader.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-        FileReader.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
-        FileReader.WriteLine("測定モード," & LogFileInfo.LogFileData.WBGT_Mode.ToString())
-        FileReader.WriteLine("データ数," & LogFileInfo.LogFileData.LogDataCount)
+            FileReader.WriteLine("保存ファイル名," & FileNameShort)
+            FileReader.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
+            FileReader.WriteLine("記録者," & LogFileInfo.Person)
+            ' Each comment entry becomes its own comma field, so an entry that contains a comma comes
+            ' back as two entries on reload.
+            FileReader.Write("備考")
+            For i = 1 To LogFileInfo.Comment.Length
+                FileReader.Write("," & LogFileInfo.Comment(i - 1))
+            Next
+            FileReader.Write(ControlChars.CrLf)
+            FileReader.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileReader.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileReader.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
+            FileReader.WriteLine("測定モード," & LogFileInfo.LogFileData.WBGT_Mode.ToString())
+            FileReader.WriteLine("データ数," & LogFileInfo.LogFileData.LogDataCount)
 
-        ' Sample rows carry no timestamp. Get_LogData rebuilds each time from the start time plus
-        ' the interval, so those header rows must come before the samples.
-        For i = 1 To LogFileInfo.LogFileData.LogDataCount
-            FileReader.WriteLine( _
-                "{0},{1},{2},{3},{4},{5}", _
-                LogData(i - 1).GloveTemp.ToString("0.0"), _
-                LogData(i - 1).Temp.ToString("0.0"), _
-                LogData(i - 1).Humi.ToString("0.0"), _
-                LogData(i - 1).Wbgt.ToString("0.0"), _
-                LogData(i - 1).Wet.ToString("0.0"), _
-                LogData(i - 1).GloveTemp_150.ToString("0.0") _
-            )
-        Next i
+            ' Sample rows carry no timestamp. Get_LogData rebuilds each time from the start time plus
+            ' the interval, so those header rows must come before the samples.
+            For i = 1 To LogFileInfo.LogFileData.LogDataCount
+                FileReader.WriteLine( _
+                    "{0},{1},{2},{3},{4},{5}", _
+                    LogData(i - 1).GloveTemp.ToString("0.0"), _
+                    LogData(i - 1).Temp.ToString("0.0"), _
+                    LogData(i - 1).Humi.ToString("0.0"), _
+                    LogData(i - 1).Wbgt.ToString("0.0"), _
+                    LogData(i - 1).Wet.ToString("0.0"), _
+                    LogData(i - 1).GloveTemp_150.ToString("0.0") _
+                )
+            Next i
 
-        FileReader.Flush()
-        FileReader.Close()
+            FileReader.Flush()
+        Finally
+            FileReader.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -188,39 +191,42 @@ Module modLogDataFile
 
         FileReader = My.Computer.FileSystem.OpenTextFileWriter(FileName, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
 
-        FileReader.WriteLine("ファイル名," & LogFileInfo.FileName)
-        FileReader.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
-        FileReader.WriteLine("記録者," & LogFileInfo.Person)
-        FileReader.Write("備考")
-        For i = 1 To LogFileInfo.Comment.Length
-            FileReader.Write("," & LogFileInfo.Comment(i - 1))
-        Next
-        FileReader.Write(ControlChars.CrLf)
-        FileReader.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-        FileReader.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-        FileReader.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
+        Try
+            FileReader.WriteLine("ファイル名," & LogFileInfo.FileName)
+            FileReader.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
+            FileReader.WriteLine("記録者," & LogFileInfo.Person)
+            FileReader.Write("備考")
+            For i = 1 To LogFileInfo.Comment.Length
+                FileReader.Write("," & LogFileInfo.Comment(i - 1))
+            Next
+            FileReader.Write(ControlChars.CrLf)
+            FileReader.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileReader.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileReader.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
 
-        FileReader.WriteLine()
-        ' The empty column name heads the time column that follows the date.
-        FileReader.WriteLine("No.,測定日時,,WBGT[℃(WBGT)],温度[℃],湿度[%RH],湿球温度[℃(w)],黒球温度[℃(g)],Φ150相当の黒球温度[℃(150g)]")
+            FileReader.WriteLine()
+            ' The empty column name heads the time column that follows the date.
+            FileReader.WriteLine("No.,測定日時,,WBGT[℃(WBGT)],温度[℃],湿度[%RH],湿球温度[℃(w)],黒球温度[℃(g)],Φ150相当の黒球温度[℃(150g)]")
 
-        For i = 1 To LogFileInfo.LogFileData.LogDataCount
-            With LogData(i - 1)
-                FileReader.WriteLine(String.Format("{0},{1},{2},{3},{4},{5},{6},{7},{8}", _
-                        i.ToString, _
-                        .MeasureDateTime.ToString("yyyy/MM/dd"), _
-                        .MeasureDateTime.ToString("HH:mm:ss"), _
-                        .Wbgt.ToString("0.0"), _
-                        .Temp.ToString("0.0"), _
-                        .Humi.ToString("0.0"), _
-                        .Wet.ToString("0.0"), _
-                        .GloveTemp.ToString("0.0"), _
-                        .GloveTemp_150.ToString("0.0")))
-            End With
-        Next i
+            For i = 1 To LogFileInfo.LogFileData.LogDataCount
+                With LogData(i - 1)
+                    FileReader.WriteLine(String.Format("{0},{1},{2},{3},{4},{5},{6},{7},{8}", _
+                            i.ToString, _
+                            .MeasureDateTime.ToString("yyyy/MM/dd"), _
+                            .MeasureDateTime.ToString("HH:mm:ss"), _
+                            .Wbgt.ToString("0.0"), _
+                            .Temp.ToString("0.0"), _
+                            .Humi.ToString("0.0"), _
+                            .Wet.ToString("0.0"), _
+                            .GloveTemp.ToString("0.0"), _
+                            .GloveTemp_150.ToString("0.0")))
+                End With
+            Next i
 
-        FileReader.Flush()
-        FileReader.Close()
+            FileReader.Flush()
+        Finally
+            FileReader.Close()
+        End Try
 
     End Sub
 
