@@ -76,7 +76,7 @@ Module UsbModule
         Dim strBuffer As String
         Dim sz As Integer
         strBuffer = vbNullChar
-        FT_Result = FTD2XX.FT_GetNumberOfDevices(sz, strBuffer, &H80000000)
+        FT_Result = FTD2XX.FT_GetNumberOfDevices(sz, strBuffer, FTD2XX.FT_LIST_NUMBER_ONLY)
         If FT_Result = FTD2XX.FT_RESULT_t.FT_OK Then
             Return sz
         Else
@@ -90,7 +90,7 @@ Module UsbModule
 
         ' The description is read into a 64-character buffer; the serial number below uses 16.
         Buffer = Space(64)
-        FT_Result = FTD2XX.FT_GetDeviceString(Index, Buffer, &H40000002)
+        FT_Result = FTD2XX.FT_GetDeviceString(Index, Buffer, FTD2XX.FT_LIST_BY_INDEX Or FTD2XX.FT_OPEN_BY_DESCRIPTION)
         If FT_Result = FTD2XX.FT_RESULT_t.FT_OK Then
             sz = 0
             Return GetString(Buffer, sz)
@@ -103,7 +103,7 @@ Module UsbModule
         Dim Buffer As String
         Dim sz As Integer
         Buffer = Space(16)
-        FT_Result = FTD2XX.FT_GetDeviceString(Index, Buffer, &H40000001)
+        FT_Result = FTD2XX.FT_GetDeviceString(Index, Buffer, FTD2XX.FT_LIST_BY_INDEX Or FTD2XX.FT_OPEN_BY_SERIAL_NUMBER)
         If FT_Result = FTD2XX.FT_RESULT_t.FT_OK Then
             sz = 0
             Return GetString(Buffer, sz)
