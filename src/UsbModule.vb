@@ -166,15 +166,11 @@ Module UsbModule
     End Function
 
     Public Function Usb_SetConfig(ByVal baud As enumUSB_CONFIG_BAUDRATE, ByVal parity As enumUSB_CONFIG_PARITY, ByVal databits As enumUSB_CONFIG_DATA_BITS, ByVal stopbits As enumUSB_CONFIG_STOP_BITS) As Integer
-        Dim result As Integer
-        result = Usb.SetConfig(baud, parity, databits, stopbits)
-        Return result
+        Return Usb.SetConfig(baud, parity, databits, stopbits)
     End Function
 
     Public Function Usb_DeviceClose() As Integer
-        Dim result As Integer
-        result = Usb.DeviceClose()
-        Return result
+        Return Usb.DeviceClose()
     End Function
 
     ''' <summary>
