@@ -11,7 +11,7 @@ Module modRegistry
         ver = GetSetting("HSM_DSP", "SYSTEM", "Version", "")
 
         Select Case ver
-            Case "0.01"        'レジストリのver0.01
+            Case REGISTRY_VERSION        'レジストリのver0.01
             Case ""
                 Call DispMessage_Registry_NewMake()
                 Call Init_Registry()                        'まだ作ってない場合。レジストリを作る。
@@ -41,7 +41,7 @@ Module modRegistry
 
     Public Sub Init_Registry()
         ' This must equal the Case in Load_Registry, or every start repeats the initialisation.
-        SaveSetting("HSM_DSP", "SYSTEM", "Version", "0.01")
+        SaveSetting("HSM_DSP", "SYSTEM", "Version", REGISTRY_VERSION)
 
         Call Reg_Init_OperatorInfo()
         Call Reg_Init_SaveFolder()
@@ -113,7 +113,7 @@ Module modRegistry
             ' Collection indexes start at 1, matching the Operator1..N key names.
             For i = 1 To .OperatorNames.Count
                 Key = "Operator" & i.ToString
-                SaveSetting("HSM_DSP", "SYSTEM", Key, CStr(.OperatorNames(CInt(i))))
+                SaveSetting("HSM_DSP", "SYSTEM", Key, CStr(.OperatorNames(i)))
             Next i
 
             SaveSetting("HSM_DSP", "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
@@ -166,10 +166,10 @@ Module modRegistry
         Dim i As Short
         Dim Key As String
 
-        For i = 1 To 6
+        For i = 1 To MAX_POINT_TEMP
             Key = "StdTemp" & i.ToString
             ' The default is the value already in memory, so an absent key leaves StdTemp(i)
-            ' unchanged. Indexes 1 to 6 are used, so the array needs an upper bound of at least 6.
+            ' unchanged. Indexes 1 to MAX_POINT_TEMP are used, so the array needs that upper bound.
             SetData.StdTemp(i) = CSng(GetSetting("HSM_DSP", "SYSTEM", Key, SetData.StdTemp(i).ToString))
         Next i
 
@@ -179,7 +179,7 @@ Module modRegistry
         Dim i As Short
         Dim Key As String
 
-        For i = 1 To 6
+        For i = 1 To MAX_POINT_TEMP
             Key = "StdTemp" & i.ToString
             SaveSetting("HSM_DSP", "SYSTEM", Key, SetData.StdTemp(i).ToString)
         Next i
@@ -243,7 +243,7 @@ Module modRegistry
         Dim i As Short
         Dim Key As String
 
-        For i = 1 To 6
+        For i = 1 To MAX_POINT_HUMI
             Key = "StdHumi" & i.ToString
             ' As with StdTemp, an absent key leaves StdHumi(i) unchanged.
             SetData.StdHumi(i) = CSng(GetSetting("HSM_DSP", "SYSTEM", Key, SetData.StdHumi(i).ToString))
@@ -255,7 +255,7 @@ Module modRegistry
         Dim i As Short
         Dim Key As String
 
-        For i = 1 To 6
+        For i = 1 To MAX_POINT_HUMI
             Key = "StdHumi" & i.ToString
             SaveSetting("HSM_DSP", "SYSTEM", Key, SetData.StdHumi(i).ToString)
         Next i
