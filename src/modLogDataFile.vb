@@ -6,38 +6,38 @@ Module modLogDataFile
     ''' entries. An existing file is overwritten.
     ''' </summary>
     Public Sub Save_LogData(ByVal FileName As String, ByRef LogFileInfo As modUserType.LogFileInfo_t, ByRef LogData() As modUserType.MeasureData_t)
-        Dim FileReader As System.IO.StreamWriter
+        Dim FileWriter As System.IO.StreamWriter
         Dim FileNameShort As String
         Dim i As Integer
 
         FileNameShort = System.IO.Path.GetFileName(FileName)
 
-        FileReader = My.Computer.FileSystem.OpenTextFileWriter(FileName, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        FileWriter = My.Computer.FileSystem.OpenTextFileWriter(FileName, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
 
         Try
             ' Get_LogData rejects the file unless this marker is the first line.
-            FileReader.WriteLine("HSM_DSP")
+            FileWriter.WriteLine("HSM_DSP")
 
-            FileReader.WriteLine("保存ファイル名," & FileNameShort)
-            FileReader.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
-            FileReader.WriteLine("記録者," & LogFileInfo.Person)
+            FileWriter.WriteLine("保存ファイル名," & FileNameShort)
+            FileWriter.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
+            FileWriter.WriteLine("記録者," & LogFileInfo.Person)
             ' Each comment entry becomes its own comma field, so an entry that contains a comma comes
             ' back as two entries on reload.
-            FileReader.Write("備考")
+            FileWriter.Write("備考")
             For i = 1 To LogFileInfo.Comment.Length
-                FileReader.Write("," & LogFileInfo.Comment(i - 1))
+                FileWriter.Write("," & LogFileInfo.Comment(i - 1))
             Next
-            FileReader.Write(ControlChars.CrLf)
-            FileReader.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-            FileReader.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-            FileReader.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
-            FileReader.WriteLine("測定モード," & LogFileInfo.LogFileData.WBGT_Mode.ToString())
-            FileReader.WriteLine("データ数," & LogFileInfo.LogFileData.LogDataCount)
+            FileWriter.Write(ControlChars.CrLf)
+            FileWriter.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileWriter.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileWriter.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
+            FileWriter.WriteLine("測定モード," & LogFileInfo.LogFileData.WBGT_Mode.ToString())
+            FileWriter.WriteLine("データ数," & LogFileInfo.LogFileData.LogDataCount)
 
             ' Sample rows carry no timestamp. Get_LogData rebuilds each time from the start time plus
             ' the interval, so those header rows must come before the samples.
             For i = 1 To LogFileInfo.LogFileData.LogDataCount
-                FileReader.WriteLine( _
+                FileWriter.WriteLine( _
                     "{0},{1},{2},{3},{4},{5}", _
                     LogData(i - 1).GloveTemp.ToString("0.0"), _
                     LogData(i - 1).Temp.ToString("0.0"), _
@@ -48,9 +48,9 @@ Module modLogDataFile
                 )
             Next i
 
-            FileReader.Flush()
+            FileWriter.Flush()
         Finally
-            FileReader.Close()
+            FileWriter.Close()
         End Try
     End Sub
 
@@ -186,31 +186,31 @@ Module modLogDataFile
     ''' comes from MeasureDateTime.
     ''' </summary>
     Public Sub Save_CSVData(ByVal FileName As String, ByRef LogFileInfo As modUserType.LogFileInfo_t, ByRef LogData() As modUserType.MeasureData_t)
-        Dim FileReader As System.IO.StreamWriter
+        Dim FileWriter As System.IO.StreamWriter
         Dim i As Integer
 
-        FileReader = My.Computer.FileSystem.OpenTextFileWriter(FileName, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        FileWriter = My.Computer.FileSystem.OpenTextFileWriter(FileName, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
 
         Try
-            FileReader.WriteLine("ファイル名," & LogFileInfo.FileName)
-            FileReader.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
-            FileReader.WriteLine("記録者," & LogFileInfo.Person)
-            FileReader.Write("備考")
+            FileWriter.WriteLine("ファイル名," & LogFileInfo.FileName)
+            FileWriter.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
+            FileWriter.WriteLine("記録者," & LogFileInfo.Person)
+            FileWriter.Write("備考")
             For i = 1 To LogFileInfo.Comment.Length
-                FileReader.Write("," & LogFileInfo.Comment(i - 1))
+                FileWriter.Write("," & LogFileInfo.Comment(i - 1))
             Next
-            FileReader.Write(ControlChars.CrLf)
-            FileReader.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-            FileReader.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-            FileReader.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
+            FileWriter.Write(ControlChars.CrLf)
+            FileWriter.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileWriter.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            FileWriter.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
 
-            FileReader.WriteLine()
+            FileWriter.WriteLine()
             ' The empty column name heads the time column that follows the date.
-            FileReader.WriteLine("No.,測定日時,,WBGT[℃(WBGT)],温度[℃],湿度[%RH],湿球温度[℃(w)],黒球温度[℃(g)],Φ150相当の黒球温度[℃(150g)]")
+            FileWriter.WriteLine("No.,測定日時,,WBGT[℃(WBGT)],温度[℃],湿度[%RH],湿球温度[℃(w)],黒球温度[℃(g)],Φ150相当の黒球温度[℃(150g)]")
 
             For i = 1 To LogFileInfo.LogFileData.LogDataCount
                 With LogData(i - 1)
-                    FileReader.WriteLine(String.Format("{0},{1},{2},{3},{4},{5},{6},{7},{8}", _
+                    FileWriter.WriteLine(String.Format("{0},{1},{2},{3},{4},{5},{6},{7},{8}", _
                             i.ToString, _
                             .MeasureDateTime.ToString("yyyy/MM/dd"), _
                             .MeasureDateTime.ToString("HH:mm:ss"), _
@@ -223,9 +223,9 @@ Module modLogDataFile
                 End With
             Next i
 
-            FileReader.Flush()
+            FileWriter.Flush()
         Finally
-            FileReader.Close()
+            FileWriter.Close()
         End Try
 
     End Sub
