@@ -98,7 +98,6 @@ Public Class FrmLogData
             ' 記録者
             .Person = TxtPerson.Text
             ' 備考
-            ReDim .Comment(TxtComment.Lines.Length)
             .Comment = TxtComment.Lines
         End With
 
